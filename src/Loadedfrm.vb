@@ -1,0 +1,24 @@
+''' <summary>
+''' Shown through its default instance after the template is copied into the startup folder.
+''' </summary>
+Public Class Loadedfrm
+
+    Private Sub Loadedfrm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+    End Sub
+
+    Private Sub Label2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    End Sub
+
+    ''' <summary>
+    ''' Hides only; the application ends when the main form closes.
+    ''' </summary>
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Me.Hide()
+    End Sub
+
+    Private Sub Label1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label1.Click
+
+    End Sub
+End Class

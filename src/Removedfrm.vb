@@ -1,0 +1,16 @@
+''' <summary>
+''' Shown through its default instance after the template is deleted.
+''' </summary>
+Public Class Removedfrm
+
+    Private Sub Removedfrm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+    End Sub
+
+    ''' <summary>
+    ''' Hides only; the application ends when the main form closes.
+    ''' </summary>
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Me.Hide()
+    End Sub
+End Class
