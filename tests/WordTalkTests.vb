@@ -1,0 +1,134 @@
+''' <summary>
+''' Each test lays out its own Windows machine in a temporary folder: the registry value AppData
+''' points at its AppData folder, and it is the working directory, where MONO_IOMAP=all finds
+''' c:\Program Files\WordTalk\WordTalk.dot. Dispose puts back what was changed.
+''' </summary>
+Public Class WordTalkTests
+    Implements IDisposable
+
+    Private ReadOnly machine As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+    Private ReadOnly template As String = Path.Combine(machine, "c:/Program Files/WordTalk/WordTalk.dot")
+    Private ReadOnly startupCopy As String = Path.Combine(machine, "AppData/Microsoft/Word/Startup/WordTalk.dot")
+    Private ReadOnly shellFolders As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders")
+    Private ReadOnly oldAppData As Object = shellFolders.GetValue("AppData")
+    Private ReadOnly oldDirectory As String = Directory.GetCurrentDirectory()
+    Private ReadOnly main As New WordTalkfrm()
+
+    Public Sub New()
+        Directory.CreateDirectory(Path.GetDirectoryName(template))
+        Directory.CreateDirectory(Path.GetDirectoryName(startupCopy))
+        File.WriteAllBytes(template, {208, 207, 17, 224, 0, 1, 255})
+        shellFolders.SetValue("AppData", Path.Combine(machine, "AppData"))
+        Directory.SetCurrentDirectory(machine)
+        main.Show()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each form As Form In Application.OpenForms.Cast(Of Form).ToList()
+            form.Dispose()
+        Next
+        main.Dispose()
+        Directory.SetCurrentDirectory(oldDirectory)
+        If oldAppData Is Nothing Then shellFolders.DeleteValue("AppData") Else shellFolders.SetValue("AppData", oldAppData)
+        shellFolders.Close()
+        Directory.Delete(machine, True)
+    End Sub
+
+    Private Sub Choose(ByVal choice As String)
+        DirectCast(main.Controls(choice), RadioButton).Checked = True
+    End Sub
+
+    Private Shared Sub Press(ByVal form As Form, ByVal button As String)
+        DirectCast(form.Controls(button), Button).PerformClick()
+    End Sub
+
+    Private Shared Function Shown(ByVal name As String) As Form
+        Dim form As Form = Application.OpenForms(name)
+        Assert.True(form IsNot Nothing AndAlso form.Visible, name & " is not shown")
+        Return form
+    End Function
+
+    Private Shared Function WordTalkWindows() As Integer
+        Using list As Process = Process.Start(New ProcessStartInfo("xwininfo", "-root -tree") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Return Text.RegularExpressions.Regex.Matches(list.StandardOutput.ReadToEnd(), """WordTalk"": \(").Count
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub StartFromTheReadmeOpensTheMainWindow()
+        Dim root As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../.."))
+        Dim start As New ProcessStartInfo("bash", "stubs/windows-machine.sh """ & machine & """") With {.UseShellExecute = False, .WorkingDirectory = root}
+        start.EnvironmentVariables("HOME") = machine
+        Dim others As Integer = WordTalkWindows()
+        Using program As Process = Process.Start(start)
+            Try
+                Dim deadline As Date = Date.Now.AddSeconds(60)
+                Do While WordTalkWindows() = others AndAlso Not program.HasExited AndAlso Date.Now < deadline
+                    Threading.Thread.Sleep(500)
+                Loop
+                Assert.True(WordTalkWindows() > others, "no window WordTalk came up")
+            Finally
+                If Not program.HasExited Then program.Kill()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AddCopiesTheTemplateIntoWordStartup()
+        Choose("RadioButton1")
+        Press(main, "Button1")
+        Assert.Equal(File.ReadAllBytes(template), File.ReadAllBytes(startupCopy))
+        Assert.False(main.Visible)
+        Assert.Equal("WordTalk now copied to startup.", Shown("Loadedfrm").Controls("Label1").Text)
+    End Sub
+
+    <Fact>
+    Public Sub RemoveDeletesTheCopyInWordStartup()
+        File.Copy(template, startupCopy)
+        Choose("RadioButton2")
+        Press(main, "Button1")
+        Assert.False(File.Exists(startupCopy))
+        Assert.False(main.Visible)
+        Assert.Equal("WordTalk now removed from Word", Shown("Removedfrm").Controls("Label1").Text)
+    End Sub
+
+    <Theory>
+    <InlineData("RadioButton1", "Loadedfrm")>
+    <InlineData("RadioButton2", "Removedfrm")>
+    Public Sub FinishHidesTheConfirmation(ByVal choice As String, ByVal confirmation As String)
+        Choose(choice)
+        Press(main, "Button1")
+        Dim form As Form = Shown(confirmation)
+        Press(form, "Button1")
+        Assert.False(form.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub CancelHidesTheMainWindow()
+        Press(main, "Button2")
+        Assert.False(main.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub ContinueWithNeitherOptionCheckedDoesNothing()
+        DirectCast(main.Controls("RadioButton1"), RadioButton).Checked = False
+        DirectCast(main.Controls("RadioButton2"), RadioButton).Checked = False
+        Press(main, "Button1")
+        Assert.True(main.Visible)
+        Assert.False(File.Exists(startupCopy))
+        Assert.Null(Application.OpenForms("Loadedfrm"))
+        Assert.Null(Application.OpenForms("Removedfrm"))
+    End Sub
+
+    <Theory>
+    <InlineData("RadioButton1", "Loadedfrm")>
+    <InlineData("RadioButton2", "Removedfrm")>
+    Public Sub AFileThatIsNotThereIsSkippedAndTheConfirmationStillShows(ByVal choice As String, ByVal confirmation As String)
+        File.Delete(template)
+        Choose(choice)
+        Press(main, "Button1")
+        Assert.False(File.Exists(startupCopy))
+        Assert.False(main.Visible)
+        Shown(confirmation)
+    End Sub
+End Class
