@@ -6,8 +6,9 @@
 # the built WordTalk.exe there under Mono, with MONO_IOMAP=all for its Windows paths.
 set -e
 here=$(cd "$(dirname "$0")" && pwd)
-mkdir -p "${1:-$here/../machine}"
-machine=$(cd "${1:-$here/../machine}" && pwd)
+machine=${1:-$here/../machine}
+mkdir -p "$machine"
+machine=$(cd "$machine" && pwd)
 mkdir -p "$machine/c:/Program Files/WordTalk" "$machine/AppData/Microsoft/Word/Startup"
 cp "$here/WordTalk.dot" "$machine/c:/Program Files/WordTalk/WordTalk.dot"
 key="$HOME/.mono/registry/CurrentUser/software/microsoft/windows/currentversion/explorer/shell folders"

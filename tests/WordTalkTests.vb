@@ -63,10 +63,12 @@ Public Class WordTalkTests
         Using program As Process = Process.Start(start)
             Try
                 Dim deadline As Date = Date.Now.AddSeconds(60)
-                Do While WordTalkWindows() = others AndAlso Not program.HasExited AndAlso Date.Now < deadline
+                Dim windows As Integer = WordTalkWindows()
+                Do While windows = others AndAlso Not program.HasExited AndAlso Date.Now < deadline
                     Threading.Thread.Sleep(500)
+                    windows = WordTalkWindows()
                 Loop
-                Assert.True(WordTalkWindows() > others, "no window WordTalk came up")
+                Assert.True(windows > others, "no window WordTalk came up")
             Finally
                 If Not program.HasExited Then program.Kill()
             End Try
