@@ -12,10 +12,11 @@ Public Class Loadedfrm
     End Sub
 
     ''' <summary>
-    ''' Hides only; the application ends when the main form closes.
+    ''' Hides, then closes the main form, which ends the application.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Me.Hide()
+        WordTalkfrm.Close()
     End Sub
 
     Private Sub Label1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label1.Click

@@ -5,8 +5,8 @@ Public Class WordTalkfrm
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ' A failed copy or delete is skipped silently, and the confirmation form still appears.
-        On Error Resume Next
+        ' A failed copy or delete is reported, and this form stays open.
+        On Error GoTo Failed
         Dim HomeDirectory As String
         Dim startup1 As String
         ' Returns 0 when the AppData value is absent.
@@ -16,7 +16,7 @@ Public Class WordTalkfrm
         ' With neither option checked, nothing happens and this form stays open.
         If RadioButton1.Checked = True Then
 
-            FileCopy("c:\Program Files\WordTalk\WordTalk.dot", startup1 & "\WordTalk.dot")
+            FileCopy(My.Application.Info.DirectoryPath & "\WordTalk.dot", startup1 & "\WordTalk.dot")
             Me.Hide()
             Loadedfrm.Show()
         End If
@@ -26,10 +26,13 @@ Public Class WordTalkfrm
             Me.Hide()
             Removedfrm.Show()
         End If
+        Exit Sub
 
+Failed:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class

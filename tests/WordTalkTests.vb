@@ -1,25 +1,22 @@
 ''' <summary>
-''' Each test lays out its own Windows machine in a temporary folder: the registry value AppData
-''' points at its AppData folder, and it is the working directory, where MONO_IOMAP=all finds
-''' c:\Program Files\WordTalk\WordTalk.dot. Dispose puts back what was changed.
+''' Each test lays out its own Windows machine in a temporary folder, where the registry value AppData
+''' points at its AppData folder. The template lies beside the program, and the main window is the
+''' program's own default instance. Dispose puts back what was changed.
 ''' </summary>
 Public Class WordTalkTests
     Implements IDisposable
 
     Private ReadOnly machine As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-    Private ReadOnly template As String = Path.Combine(machine, "c:/Program Files/WordTalk/WordTalk.dot")
+    Private ReadOnly template As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "WordTalk.dot")
     Private ReadOnly startupCopy As String = Path.Combine(machine, "AppData/Microsoft/Word/Startup/WordTalk.dot")
     Private ReadOnly shellFolders As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders")
     Private ReadOnly oldAppData As Object = shellFolders.GetValue("AppData")
-    Private ReadOnly oldDirectory As String = Directory.GetCurrentDirectory()
-    Private ReadOnly main As New WordTalkfrm()
+    Private ReadOnly main As WordTalkfrm = WordTalk.My.MyProject.Forms.WordTalkfrm
 
     Public Sub New()
-        Directory.CreateDirectory(Path.GetDirectoryName(template))
         Directory.CreateDirectory(Path.GetDirectoryName(startupCopy))
         File.WriteAllBytes(template, {208, 207, 17, 224, 0, 1, 255})
         shellFolders.SetValue("AppData", Path.Combine(machine, "AppData"))
-        Directory.SetCurrentDirectory(machine)
         main.Show()
     End Sub
 
@@ -28,19 +25,31 @@ Public Class WordTalkTests
             form.Dispose()
         Next
         main.Dispose()
-        Directory.SetCurrentDirectory(oldDirectory)
         If oldAppData Is Nothing Then shellFolders.DeleteValue("AppData") Else shellFolders.SetValue("AppData", oldAppData)
         shellFolders.Close()
         Directory.Delete(machine, True)
+        File.Delete(template)
     End Sub
 
     Private Sub Choose(ByVal choice As String)
         DirectCast(main.Controls(choice), RadioButton).Checked = True
     End Sub
 
-    Private Shared Sub Press(ByVal form As Form, ByVal button As String)
-        DirectCast(form.Controls(button), Button).PerformClick()
-    End Sub
+    ''' <summary>
+    ''' Presses the button and closes the message box that it brings up; returns that box, or Nothing.
+    ''' </summary>
+    Private Shared Function Press(ByVal form As Form, ByVal button As String) As Form
+        Dim box As Form = Nothing
+        Using closer As New Timer With {.Interval = 100}
+            AddHandler closer.Tick, Sub()
+                                        box = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(open) open.Modal)
+                                        If box IsNot Nothing Then closer.Stop() : box.Close()
+                                    End Sub
+            closer.Start()
+            DirectCast(form.Controls(button), Button).PerformClick()
+        End Using
+        Return box
+    End Function
 
     Private Shared Function Shown(ByVal name As String) As Form
         Dim form As Form = Application.OpenForms(name)
@@ -97,18 +106,20 @@ Public Class WordTalkTests
     <Theory>
     <InlineData("RadioButton1", "Loadedfrm")>
     <InlineData("RadioButton2", "Removedfrm")>
-    Public Sub FinishHidesTheConfirmation(ByVal choice As String, ByVal confirmation As String)
+    Public Sub FinishHidesTheConfirmationAndClosesTheMainWindow(ByVal choice As String, ByVal confirmation As String)
+        File.Copy(template, startupCopy)
         Choose(choice)
         Press(main, "Button1")
         Dim form As Form = Shown(confirmation)
         Press(form, "Button1")
         Assert.False(form.Visible)
+        Assert.True(main.IsDisposed, "the main window is still open, so the program does not end")
     End Sub
 
     <Fact>
-    Public Sub CancelHidesTheMainWindow()
+    Public Sub CancelClosesTheMainWindow()
         Press(main, "Button2")
-        Assert.False(main.Visible)
+        Assert.True(main.IsDisposed, "the main window is still open, so the program does not end")
     End Sub
 
     <Fact>
@@ -125,12 +136,12 @@ Public Class WordTalkTests
     <Theory>
     <InlineData("RadioButton1", "Loadedfrm")>
     <InlineData("RadioButton2", "Removedfrm")>
-    Public Sub AFileThatIsNotThereIsSkippedAndTheConfirmationStillShows(ByVal choice As String, ByVal confirmation As String)
+    Public Sub AFileThatIsNotThereIsReportedAndNoConfirmationShows(ByVal choice As String, ByVal confirmation As String)
         File.Delete(template)
         Choose(choice)
-        Press(main, "Button1")
+        Assert.NotNull(Press(main, "Button1"))
         Assert.False(File.Exists(startupCopy))
-        Assert.False(main.Visible)
-        Shown(confirmation)
+        Assert.True(main.Visible)
+        Assert.Null(Application.OpenForms(confirmation))
     End Sub
 End Class
