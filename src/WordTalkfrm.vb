@@ -7,11 +7,11 @@ Public Class WordTalkfrm
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' A failed copy or delete is reported, and this form stays open.
         On Error GoTo Failed
-        Dim HomeDirectory As String
+        Dim AppDataFolder As String
         Dim startup1 As String
         ' Returns 0 when the AppData value is absent.
-        HomeDirectory = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders", "AppData", 0)
-        startup1 = HomeDirectory & "\Microsoft\Word\Startup"
+        AppDataFolder = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders", "AppData", 0)
+        startup1 = AppDataFolder & "\Microsoft\Word\Startup"
 
         ' With neither option checked, nothing happens and this form stays open.
         If RadioButton1.Checked = True Then
