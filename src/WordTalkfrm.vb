@@ -8,21 +8,21 @@ Public Class WordTalkfrm
         ' A failed copy or delete is reported, and this form stays open.
         On Error GoTo Failed
         Dim AppDataFolder As String
-        Dim startup1 As String
+        Dim startupFolder As String
         ' Returns 0 when the AppData value is absent.
         AppDataFolder = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders", "AppData", 0)
-        startup1 = AppDataFolder & "\Microsoft\Word\Startup"
+        startupFolder = AppDataFolder & "\Microsoft\Word\Startup"
 
         ' With neither option checked, nothing happens and this form stays open.
         If RadioButton1.Checked = True Then
 
-            FileCopy(My.Application.Info.DirectoryPath & "\WordTalk.dot", startup1 & "\WordTalk.dot")
+            FileCopy(My.Application.Info.DirectoryPath & "\WordTalk.dot", startupFolder & "\WordTalk.dot")
             Me.Hide()
             Loadedfrm.Show()
         End If
 
         If RadioButton2.Checked = True Then
-            Kill(startup1 & "\WordTalk.dot")
+            Kill(startupFolder & "\WordTalk.dot")
             Me.Hide()
             Removedfrm.Show()
         End If
